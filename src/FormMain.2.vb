@@ -336,6 +336,20 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    Private Sub _SelLB_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) _
+    Handles _SelLB.DragDrop
+        Try
+            Dim wkFile As String = _Drop_File(e)
+            If wkFile = "" Then Exit Try
+            ' The entry under the drop point takes the file; below the last entry, the current cell.
+            Dim wkIdx As Integer = _SelLB.IndexFromPoint(_SelLB.PointToClient(New Point(e.X, e.Y)))
+            If wkIdx = ListBox.NoMatches Then wkIdx = _CurPos
+            _Set_Cell(wkIdx, wkFile)
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "ラジオボタン"
@@ -533,6 +547,9 @@ Partial Public Class FormMain
                     _CurPos = ii                            '位置
                     _CurRow = wkRow                         '行
                     _CurCol = wkCol                         '列
+                    ' The handlers that the redraw sets off store _WkCell at _CurPos, so it must
+                    ' be the clicked cell, as in _SelLB_IndexChanged.
+                    _WkCell = _Cells(_CurPos)
                     _Make_PB1(False, _CurPos)               'イメージ--再作成
 
                     wkRMax = _SelLB.Items.Count             'hある
@@ -637,6 +654,21 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    Private Sub _PB1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) _
+    Handles _PB1.DragDrop
+        Try
+            Dim wkFile As String = _Drop_File(e)
+            If wkFile = "" Then Exit Try
+            ' The click's hit test makes the cell under the drop point the current one, which then
+            ' takes the file.
+            Dim wkPT As Point = _PB1.PointToClient(New Point(e.X, e.Y))
+            _PB1_MouseUp(sender, New MouseEventArgs(MouseButtons.Left, 1, wkPT.X, wkPT.Y, 0))
+            _Set_Cell(_CurPos, wkFile)
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "ピクチャーボックス(設定部分）"
@@ -700,6 +732,17 @@ Partial Public Class FormMain
             Else
                 e.Effect = DragDropEffects.None     'ドロップを許可しない
             End If
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
+    Private Sub _PB2_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) _
+    Handles _PB2.DragDrop
+        Try
+            Dim wkFile As String = _Drop_File(e)
+            If wkFile = "" Then Exit Try
+            _Set_Cell(_CurPos, wkFile)
         Catch ex As Exception
             _LogOut(ex)
         End Try

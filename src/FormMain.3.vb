@@ -17,27 +17,73 @@ Partial Public Class FormMain
             _LogOut(ex)
         End Try
     End Sub
-    Private Sub _MI_Capt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Makes the cell under the point saved when the menu opened the current cell. Returns False
+    ''' when the point is on no cell.
+    ''' </summary>
+    Private Function _Hit_MnuPnt() As Boolean
         Try
             ' With no cells there is nothing the saved point can hit.
-            If _MaxPos = 0 Then Exit Sub
+            If _MaxPos = 0 Then Exit Function
             For _Loop As Integer = 0 To _MaxPos - 1
                 Dim _WkRow As Integer = _Loop \ _MaxCol
-                Dim _WkCol As Integer = _Loop Mod _MaxRow
+                Dim _WkCol As Integer = _Loop Mod _MaxCol
                 Dim X As Integer = _MnuPnt.X
                 Dim Y As Integer = _MnuPnt.Y
-                ' This is the cell's area in _PB1 using the cell sizes from _Mesure_BMP. The first
-                ' cell that contains the point wins because of Exit For.
-                Dim _Rect As New Rectangle(_WkCol * _PB1CellW, _WkRow * _PB1CellH, _PB1CellW, _PB1CellH)
+                ' This is the cell's area in _PB1 using the cell sizes and margins from _Mesure_BMP,
+                ' as _PB1_MouseUp and _PB1_Paint place it. The first cell that contains the point
+                ' wins because of Exit For.
+                Dim _Rect As New Rectangle(_SpcX + _WkCol * _PB1CellW, _SpcY + _WkRow * _PB1CellH, _PB1CellW, _PB1CellH)
                 If _Rect.Contains(_MnuPnt) Then
                     _CurPos = _Loop
                     _CurRow = _WkRow
                     _CurCol = _WkCol
                     _StrCapt = True
                     _StrCRct = False
+                    _Hit_MnuPnt = True
                     Exit For
                 End If
             Next
+        Catch ex As System.Exception
+            _LogOut(ex)
+        End Try
+    End Function
+    ''' <summary>
+    ''' The cell takes a copy of the screen, saved as Capture.bmp in the program's folder.
+    ''' </summary>
+    Private Sub _MI_Capt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _MI_Capt.Click
+        Try
+            If Not _Hit_MnuPnt() Then Exit Sub
+            Dim _Bounds As Rectangle = Screen.PrimaryScreen.Bounds
+            If Not _CaptBMP Is Nothing Then _CaptBMP.Dispose()
+            _CaptBMP = New Bitmap(_Bounds.Width, _Bounds.Height)
+            Using _G As Graphics = Graphics.FromImage(_CaptBMP)
+                _G.CopyFromScreen(_Bounds.Location, Point.Empty, _Bounds.Size)
+            End Using
+            ' GetFullPath turns the "\" into this system's separator, which Save needs.
+            _CaptBMP.Save(IO.Path.GetFullPath(_MyPath & "\Capture.bmp"), Imaging.ImageFormat.Bmp)
+            _Set_Cell(_CurPos, _MyPath & "\Capture.bmp")
+        Catch ex As System.Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The cell takes the clipboard's picture through ClipBoard.bmp; with no picture there,
+    ''' _Make_ClpBd says so and the cell is left as it is.
+    ''' </summary>
+    Private Sub _MI_CpyFrmCB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _MI_CpyFrmCB.Click
+        Try
+            If Not _Hit_MnuPnt() Then Exit Sub
+            _Make_ClpBd()
+            If Clipboard.ContainsImage Then _Set_Cell(_CurPos, _MyPath & "\ClipBoard.bmp")
+        Catch ex As System.Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+    Private Sub _MI_Clr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _MI_Clr.Click
+        Try
+            If Not _Hit_MnuPnt() Then Exit Sub
+            _Set_Cell(_CurPos, "")
         Catch ex As System.Exception
             _LogOut(ex)
         End Try
@@ -150,6 +196,24 @@ Partial Public Class FormMain
         End Try
     End Sub
     ''' <summary>
+    ''' After the divisions or the output size change: measures again and redraws every cell, with
+    ''' the current position kept inside the grid.
+    ''' </summary>
+    Public Sub _Chg_Div()
+        Try
+            _Mesure_BMP()
+            ' The cell size labels, as _UD_Changed and _Chg_PB1_Size show them.
+            _L_CellW.Text = (_OutW \ _MaxCol).ToString
+            _L_CellH.Text = (_OutH \ _MaxRow).ToString
+            _CurPos = Math.Max(0, Math.Min(_CurPos, _MaxPos - 1))
+            ' The handlers that _Set_PB2 sets off store _WkCell at _CurPos, so it must be that cell.
+            _WkCell = _Cells(_CurPos)
+            _Make_PB1(True, _CurPos)
+        Catch ex As System.Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+    ''' <summary>
     ''' _All redraws every cell, otherwise only _CurPos. The parameter hides the field of the same
     ''' name.
     ''' </summary>
@@ -174,6 +238,33 @@ Partial Public Class FormMain
         Catch ex As System.Exception
             _LogOut(ex)
         Finally
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Draws cell _Pos into _OutBMP: its picture read from _File, cut to _Rct (the whole picture
+    ''' when that is empty), turned by _Rot and drawn to fill the cell. An empty cell stays cleared.
+    ''' </summary>
+    Private Sub _Make_OutBMP(ByVal _Pos As Integer, ByVal _WkCell As _Cell)
+        Try
+            Dim _Dst As New Rectangle((_Pos Mod _MaxCol) * _OutCellW, (_Pos \ _MaxCol) * _OutCellH, _OutCellW, _OutCellH)
+            Using _G As Graphics = Graphics.FromImage(_OutBMP)
+                _G.SetClip(_Dst)
+                _G.Clear(Color.White)
+                If _WkCell._File = "" Then Exit Sub
+                Using _BMP As Bitmap = _Read_BMP(_WkCell._File)
+                    Dim _Whole As New Rectangle(0, 0, _BMP.Width, _BMP.Height)
+                    Dim _Src As Rectangle = Rectangle.Intersect(_WkCell._Rct, _Whole)
+                    If _Src.Width = 0 OrElse _Src.Height = 0 Then _Src = _Whole
+                    Using _Cut As Bitmap = _BMP.Clone(_Src, _BMP.PixelFormat)
+                        If _WkCell._Rot = "R" Then _Cut.RotateFlip(RotateFlipType.Rotate90FlipNone)
+                        If _WkCell._Rot = "L" Then _Cut.RotateFlip(RotateFlipType.Rotate270FlipNone)
+                        _G.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                        _G.DrawImage(_Cut, _Dst)
+                    End Using
+                End Using
+            End Using
+        Catch ex As System.Exception
+            _LogOut(ex)
         End Try
     End Sub
     Public Sub _Chg_PB1_Size()
@@ -205,7 +296,7 @@ Partial Public Class FormMain
     Private Sub _Set_PB2(ByVal _CurPos As Integer, ByVal _WkCell As _Cell)
         Try
             _CurRow = _CurPos \ _MaxCol
-            _CurCol = _CurPos Mod _MaxRow
+            _CurCol = _CurPos Mod _MaxCol
             ' Label updates go through Invoke when called off the UI thread.
             If Me.InvokeRequired Then
                 Me.Invoke(New _TxtDelegate(AddressOf _L_PosH_Txt), New Object() {(_CurCol + 1).ToString + "列目"})
@@ -237,6 +328,8 @@ Partial Public Class FormMain
                 _PB2.OzRotateRight = False
                 _PB2.OzRotateLeft = False
             End If
+            ' A cell with no crop yet gets one fitted to the cell's ratio below.
+            Dim _NewRct As Boolean = (_WkCell._Rct.Width = 0 OrElse _WkCell._Rct.Height = 0)
             ' A zero crop size defaults to the whole image.
             If _WkCell._Rct.Width = 0 Then _WkCell._Rct.Width = _PB2.OzImageSize.Width
             If _WkCell._Rct.Height = 0 Then _WkCell._Rct.Height = _PB2.OzImageSize.Height
@@ -250,7 +343,7 @@ Partial Public Class FormMain
                 ' Height over width of the output cell, e.g. 341 x 256 gives about 0.751.
                 _Asp = CSng(_OutCellH / _OutCellW)
                 _PB2.OzAspectRatio = _Asp
-                If _WkCell._Width <> 0 AndAlso (_WkCell._Rct.Width = 0 OrElse _WkCell._Rct.Height = 0) Then
+                If _WkCell._Width <> 0 AndAlso _NewRct Then
                     Dim _OrgAsp As Single = CSng(_WkCell._Height / _WkCell._Width)
                     ' Source taller than the cell: shorten the crop height and centre it
                     ' vertically. For example, 1000 x 1000 with 0.75 gives height 750 and Y 125.
@@ -272,6 +365,50 @@ Partial Public Class FormMain
         Finally
         End Try
     End Sub
+    ''' <summary>
+    ''' Cell _Pos takes the file ("" empties it), with no crop and no turn, and becomes the current
+    ''' cell, shown in the preview, the list and _PB2.
+    ''' </summary>
+    Public Sub _Set_Cell(ByVal _Pos As Integer, ByVal _File As String)
+        Try
+            Dim _NewCell As _Cell = Nothing
+            _NewCell._Rot = "-"
+            If Not _File = "" Then
+                Using _BMP As Bitmap = _Read_BMP(_File)
+                    _NewCell._File = IO.Path.GetFullPath(_File)
+                    _NewCell._Width = _BMP.Width
+                    _NewCell._Height = _BMP.Height
+                End Using
+            End If
+            _Cells(_Pos) = _NewCell
+            _CurPos = _Pos
+            _WkCell = _NewCell
+            ' _Set_PB2 fits the new crop to the cell before the list's selection draws the cell.
+            _NoWk = True
+            _Set_PB2(_Pos, _NewCell)
+            _NoWk = False
+            _Make_SelLB()
+            _SelLB.SelectedIndex = _Pos
+        Catch ex As System.Exception
+            _NoWk = False
+            _LogOut(ex)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The first dropped file when its extension, in any case, is in _ExtList; otherwise "".
+    ''' </summary>
+    Public Function _Drop_File(ByVal e As DragEventArgs) As String
+        Try
+            Dim _Drops() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
+            Dim _Ext As String = IO.Path.GetExtension(_Drops(0))
+            If Array.Exists(_ExtList, Function(_X) String.Equals(_X, _Ext, StringComparison.OrdinalIgnoreCase)) Then
+                Return _Drops(0)
+            End If
+        Catch ex As System.Exception
+            _LogOut(ex)
+        End Try
+        Return ""
+    End Function
     Public Sub _Make_SelLB()
         Try
             ' Skipped until initialisation is done and the output and grid sizes are set.

@@ -980,6 +980,7 @@ Partial Public Class FormMain
         Me._PB1.AllowDrop = True
         Me._PB1.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me._PB1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me._PB1.ContextMenuStrip = Me._CMS_Src
         Me._PB1.Cursor = System.Windows.Forms.Cursors.Arrow
         Me._PB1.Dock = System.Windows.Forms.DockStyle.Fill
         Me._PB1.Location = New System.Drawing.Point(0, 0)

@@ -330,6 +330,107 @@ Module Module1
 
     '=============================================
 
+    Public Sub _ReadIni()
+
+        Try
+
+            Dim _IniFile As String = Application.StartupPath & "\IxveRio.txt"
+
+            ' Without a settings file the designer's layout stands; _PB_V follows it.
+            _PB_V = _FormMain._RB_Lay_V.Checked
+
+            If IO.File.Exists(_IniFile) Then
+
+                ' Reads the file _OutIni writes, with the same keys and code page.
+                Using _Reader As New IO.StreamReader(_IniFile, System.Text.Encoding.GetEncoding(932))
+
+                    Dim _InFiles As Boolean = False
+
+                    With _FormMain
+
+                        Do While _Reader.Peek() > -1
+
+                            Dim _Line As String = _Reader.ReadLine
+
+                            If _InFiles Then
+
+                                ' One cell a line: "X,Y,Width,Height;Rot;File".
+                                Dim _Parts() As String = _Line.Split(New Char() {";"c}, 3)
+                                Dim _Nums() As String = _Parts(0).Split(","c)
+                                Dim _RdCell As _Cell = Nothing
+                                _RdCell._Rct = New Rectangle(CInt(_Nums(0)), CInt(_Nums(1)), CInt(_Nums(2)), CInt(_Nums(3)))
+                                _RdCell._Rot = _Parts(1)
+                                _RdCell._File = _Parts(2)
+                                If IO.File.Exists(_RdCell._File) Then
+                                    Using _Bmp As Bitmap = _Read_BMP(_RdCell._File)
+                                        _RdCell._Width = _Bmp.Width
+                                        _RdCell._Height = _Bmp.Height
+                                    End Using
+                                End If
+                                _Cells.Add(_RdCell)
+
+                            ElseIf _Line = "[Files]" Then
+
+                                _InFiles = True
+                                _Cells.Clear()
+
+                            Else
+
+                                Dim _Kv() As String = _Line.Split(New Char() {"="c}, 2)
+
+                                Select Case _Kv(0)
+                                    Case "X" : .Left = CInt(_Kv(1))
+                                    Case "Y" : .Top = CInt(_Kv(1))
+                                    Case "W" : .Width = CInt(_Kv(1))
+                                    Case "H" : .Height = CInt(_Kv(1))
+                                    Case "OutW" : ._UD_OutW.Value = CDec(_Kv(1))
+                                    Case "OutH" : ._UD_OutH.Value = CDec(_Kv(1))
+                                    Case "DivV" : ._UD_DivV.Value = CDec(_Kv(1))
+                                    Case "DivH" : ._UD_DivH.Value = CDec(_Kv(1))
+                                    Case "OutFmt"
+                                        ' Numbered 1 to 5 in the order _OutIni writes them.
+                                        Dim _Fmt() As RadioButton = {._RB_JPG, ._RB_BMP, ._RB_GIF, ._RB_PNG, ._RB_ClpBd}
+                                        _Fmt(CInt(_Kv(1)) - 1).Checked = True
+                                    Case "Virtical Layout" : _PB_V = CBool(_Kv(1))
+                                    Case "Splitter1 Pos" : _Spl1Pos = CInt(_Kv(1))
+                                    Case "Splitter7 Pos Horizontal" : _Spl7PosH = CInt(_Kv(1))
+                                    Case "Splitter7 Pos Virtical" : _Spl7PosV = CInt(_Kv(1))
+                                    Case "CurDir" : If IO.Directory.Exists(_Kv(1)) Then _CurDir = _Kv(1)
+                                    Case "SelectionColor"
+                                        ._B_Color.BackColor = Color.FromArgb(CInt(_Kv(1)))
+                                        ._PB2.OzSelectedRectangleColor = ._B_Color.BackColor
+                                End Select
+
+                            End If
+
+                        Loop
+
+                        ' The layout and splitters are set once all their values are read.
+                        If _PB_V Then ._RB_Lay_V.Checked = True Else ._RB_Lay_H.Checked = True
+                        ._SC07.Orientation = If(_PB_V, Orientation.Horizontal, Orientation.Vertical)
+                        ._SC07.SplitterDistance = If(_PB_V, _Spl7PosV, _Spl7PosH)
+                        ._SC01.SplitterDistance = _Spl1Pos
+
+                    End With
+
+                End Using
+
+            End If
+
+            ' Handlers wait for this flag; the folder is selected after it, so the thumbnails are listed.
+            _IniDone = True
+            _FormMain._DirTV.OzSelectedDirectory = _CurDir
+
+        Catch ex As Exception
+            ' Set here too, so a damaged file cannot leave every handler waiting.
+            _IniDone = True
+            _LogOut(ex)
+        End Try
+
+    End Sub
+
+    '=============================================
+
     Public Sub _Wrt_Mrg()
 
         Try
@@ -432,7 +533,8 @@ Module Module1
 
                         _Grp.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                         _Grp.DrawImage(_Img, 0, 0, _Img.Width, _Img.Height)
-                        _Bmp.Save(_MyPath & "\ClipBoard.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                        ' GetFullPath turns the "\" into this system's separator, which Save needs.
+                        _Bmp.Save(IO.Path.GetFullPath(_MyPath & "\ClipBoard.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
 
                     End Using
 
@@ -445,6 +547,17 @@ Module Module1
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' Reads a picture through a stream into a new bitmap, so the file is not held open.
+    ''' </summary>
+    Public Function _Read_BMP(ByVal _File As String) As Bitmap
+
+        Using _Fs As New IO.FileStream(_File, IO.FileMode.Open, IO.FileAccess.Read), _Img As Image = Image.FromStream(_Fs)
+            Return New Bitmap(_Img)
+        End Using
+
+    End Function
 
     Public Sub _LogOut(ByVal _OutEx As Exception)
 
