@@ -269,8 +269,8 @@ Partial Public Class FormMain
     End Sub
     Public Sub _Chg_PB1_Size()
         Try
-            ' Saved before the rebuild, which shows cell 0, so the same cell can be reselected
-            ' afterwards.
+            ' Saved before the rebuild, which shows this cell: the handlers that showing a cell sets
+            ' off store _WkCell at _CurPos, so showing another one would give it that cell's turn.
             Dim _WkPos As Integer = _CurPos
             If Me Is Nothing OrElse _PB1 Is Nothing Then Exit Sub
             _PB1W = _PB1.Width
@@ -285,7 +285,7 @@ Partial Public Class FormMain
             _NoWk = True
             _Chg_Div()
             _Mesure_BMP()
-            _Make_PB1(True, 0)
+            _Make_PB1(True, _WkPos)
             _Make_PB1(False, _WkPos)
             _NoWk = False
         Catch ex As System.Exception
