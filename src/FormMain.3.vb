@@ -24,7 +24,7 @@ Partial Public Class FormMain
     Private Function _Hit_MnuPnt() As Boolean
         Try
             ' With no cells there is nothing the saved point can hit.
-            If _MaxPos = 0 Then Exit Function
+            If _MaxPos = 0 Then Return False
             For _Loop As Integer = 0 To _MaxPos - 1
                 Dim _WkRow As Integer = _Loop \ _MaxCol
                 Dim _WkCol As Integer = _Loop Mod _MaxCol
@@ -32,7 +32,7 @@ Partial Public Class FormMain
                 Dim Y As Integer = _MnuPnt.Y
                 ' This is the cell's area in _PB1 using the cell sizes and margins from _Mesure_BMP,
                 ' as _PB1_MouseUp and _PB1_Paint place it. The first cell that contains the point
-                ' wins because of Exit For.
+                ' wins.
                 Dim _Rect As New Rectangle(_SpcX + _WkCol * _PB1CellW, _SpcY + _WkRow * _PB1CellH, _PB1CellW, _PB1CellH)
                 If _Rect.Contains(_MnuPnt) Then
                     _CurPos = _Loop
@@ -40,13 +40,13 @@ Partial Public Class FormMain
                     _CurCol = _WkCol
                     _StrCapt = True
                     _StrCRct = False
-                    _Hit_MnuPnt = True
-                    Exit For
+                    Return True
                 End If
             Next
         Catch ex As System.Exception
             _LogOut(ex)
         End Try
+        Return False
     End Function
     ''' <summary>
     ''' The cell takes a copy of the screen, saved as Capture.bmp in the program's folder.
