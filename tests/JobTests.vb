@@ -17,6 +17,12 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub PicturePlugins_AreLoadedAtStart_AndHereAddNoTypes()
+        Assert.True(_SPIEnb)
+        Assert.Equal({".jpg", ".jpeg", ".bmp", ".png", ".gif"}, _ExtList)
+    End Sub
+
+    <Fact>
     Public Sub BrowseFolders_ListsTheFolderPictures()
         Run(Sub() F._DirTV.OzSelectedDirectory = Pics)
         Assert.Equal(Pics, _CurDir)
