@@ -286,7 +286,6 @@ Partial Public Class FormMain
             _Chg_Div()
             _Mesure_BMP()
             _Make_PB1(True, _WkPos)
-            _Make_PB1(False, _WkPos)
             _NoWk = False
         Catch ex As System.Exception
             _LogOut(ex)
