@@ -202,6 +202,8 @@ Partial Public Class FormMain
     Public Sub _Chg_Div()
         Try
             _Mesure_BMP()
+            ' Before Module1 makes _Cells, while FormMain is being made.
+            If _Cells Is Nothing Then Exit Sub
             ' The cell size labels, as _UD_Changed and _Chg_PB1_Size show them.
             _L_CellW.Text = (_OutW \ _MaxCol).ToString
             _L_CellH.Text = (_OutH \ _MaxRow).ToString
