@@ -271,9 +271,6 @@ Partial Public Class FormMain
     End Sub
     Public Sub _Chg_PB1_Size()
         Try
-            ' Saved before the rebuild, which shows this cell: the handlers that showing a cell sets
-            ' off store _WkCell at _CurPos, so showing another one would give it that cell's turn.
-            Dim _WkPos As Integer = _CurPos
             If Me Is Nothing OrElse _PB1 Is Nothing Then Exit Sub
             _PB1W = _PB1.Width
             _PB1H = _PB1.Height
@@ -286,8 +283,6 @@ Partial Public Class FormMain
             End If
             _NoWk = True
             _Chg_Div()
-            _Mesure_BMP()
-            _Make_PB1(True, _WkPos)
             _NoWk = False
         Catch ex As System.Exception
             _LogOut(ex)
