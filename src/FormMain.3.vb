@@ -69,13 +69,14 @@ Partial Public Class FormMain
     End Sub
     ''' <summary>
     ''' The cell takes the clipboard's picture through ClipBoard.bmp; with no picture there,
-    ''' _Make_ClpBd says so and the cell is left as it is.
+    ''' _Make_ClpBd says so and it leaves before the hit test, so the current cell stays the one
+    ''' shown.
     ''' </summary>
     Private Sub _MI_CpyFrmCB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _MI_CpyFrmCB.Click
         Try
-            If Not _Hit_MnuPnt() Then Exit Sub
             _Make_ClpBd()
-            If Clipboard.ContainsImage Then _Set_Cell(_CurPos, _MyPath & "\ClipBoard.bmp")
+            If Not Clipboard.ContainsImage OrElse Not _Hit_MnuPnt() Then Exit Sub
+            _Set_Cell(_CurPos, _MyPath & "\ClipBoard.bmp")
         Catch ex As System.Exception
             _LogOut(ex)
         End Try

@@ -107,9 +107,13 @@ Public Class RuleTests
             _Old.Save(Path.Combine(Folder, "ClipBoard.bmp"))
         End Using
         Run(Sub() Clipboard.Clear())
-        Menu(4, F._MI_CpyFrmCB)
+        Menu(1, F._MI_CpyFrmCB)
         Assert.Equal("クリップボードに画像がありません", [Get](Function() F._StsMsg.Text))
+        ' Cell 4 stays the current cell, so the turn goes to it and cell 1 stays empty.
+        Run(Sub() F._RB_RotL.PerformClick())
+        Assert.True(String.IsNullOrEmpty(_Cells(1)._File))
         Assert.Equal(Path.Combine(Pics, "a.jpg"), _Cells(4)._File)
+        Assert.Equal("L", _Cells(4)._Rot)
     End Sub
 
     <Fact>
