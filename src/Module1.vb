@@ -561,9 +561,9 @@ Module Module1
 
     Public Sub _LogOut(ByVal _OutEx As Exception)
 
-        ' Debug.WriteLine only runs in DEBUG builds, so in a release build an exception passed
-        ' here leaves no trace.
-        Debug.WriteLine(_OutEx.ToString)
+        ' Trace.WriteLine also runs in a release build, so an exception passed here reaches the
+        ' trace listeners there too.
+        Trace.WriteLine(_OutEx.ToString)
 
     End Sub
 
