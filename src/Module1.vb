@@ -586,7 +586,7 @@ Module Module1
 
     ' ファイル関連の宣言
     Public Const INVALID_HANDLE_VALUE = -1
-    Public Const MAX_PATH = 256S
+    Public Const MAX_PATH = 260S
 
     ' 戻り値 ファイルハンドル
     ' 引数   lpFileName             - ファイル名
@@ -671,7 +671,7 @@ Module Module1
         Dim dwReserved0 As Integer
         Dim dwReserved1 As Integer
         <VBFixedString(MAX_PATH), _
-         Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=256)> _
+         Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=MAX_PATH)> _
         Dim cFileName As String
         <VBFixedString(14), _
          Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=14)> _
