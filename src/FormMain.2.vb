@@ -436,7 +436,7 @@ Partial Public Class FormMain
                 _MaxCol = _UD_DivH.Value        '最大列数(デフォルト3)
                 _MaxRow = _UD_DivV.Value        '行数(デフォルト3)
                 _MaxPos = _MaxRow * _MaxCol     '最大項目数
-                If _CurPos > _MaxPos Then _CurPos = _MaxPos
+                If _CurPos > _MaxPos - 1 Then _CurPos = _MaxPos - 1
             End If
 
             ' Integer division drops the remainder. An output of 400x300 with 3 columns and 2 rows
