@@ -205,9 +205,9 @@ Partial Public Class FormMain
             _Mesure_BMP()
             ' Before Module1 makes _Cells, while FormMain is being made.
             If _Cells Is Nothing Then Exit Sub
-            ' The cell size labels, as _UD_Changed and _Chg_PB1_Size show them.
-            _L_CellW.Text = (_OutW \ _MaxCol).ToString
-            _L_CellH.Text = (_OutH \ _MaxRow).ToString
+            ' The cell size labels show the size _Mesure_BMP gives the cells.
+            _L_CellW.Text = _OutCellW.ToString
+            _L_CellH.Text = _OutCellH.ToString
             _CurPos = Math.Max(0, Math.Min(_CurPos, _MaxPos - 1))
             ' The handlers that _Set_PB2 sets off store _WkCell at _CurPos, so it must be that cell.
             _WkCell = _Cells(_CurPos)
