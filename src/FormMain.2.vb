@@ -187,15 +187,16 @@ Partial Public Class FormMain
             '■登録された選択リスト・セルデータを削除
 
             _SelLB.Items.Clear()        'hある
-            ' Setting the spin boxes below raises their ValueChanged handlers, so the grid is
-            ' rebuilt after _Cells is emptied. Zero crop sizes are ignored by the rectangle
-            ' handler.
+            ' The grid is rebuilt after _Cells is emptied: by the spin boxes' ValueChanged
+            ' handlers, and by _Chg_Div for a 1 x 1 grid, whose boxes do not change. Zero crop
+            ' sizes are ignored by the rectangle handler.
             _WkCell = Nothing           'hある
             _Cells.Clear()              'hある
             _PB1.OzImageFile = ""       'hある
 
             _UD_DivH.Value = 1          'hある
             _UD_DivV.Value = 1          'hある
+            _Chg_Div()
             _UD_RctX.Value = 0          'hある
             _UD_RctY.Value = 0          'hある
             _UD_RctW.Value = 0          'hある

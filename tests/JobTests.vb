@@ -127,6 +127,11 @@ Public Class JobTests
         Assert.Equal({"1"}, [Get](Function() F._SelLB.Items.Cast(Of String).ToArray))
         Assert.Equal({1D, 1D}, {F._UD_DivH.Value, F._UD_DivV.Value})
         Assert.True(_Cells.All(Function(_C) String.IsNullOrEmpty(_C._File)))
+        ' Again on the 1 x 1 grid, whose boxes do not change: the cell still takes a picture.
+        Put(0, "b.png")
+        Run(Sub() F._B_Clr.PerformClick())
+        Put(0, "a.jpg")
+        Assert.Equal({"a.jpg"}, [Get](Function() F._SelLB.Items.Cast(Of String).ToArray))
     End Sub
 
     <Fact>
