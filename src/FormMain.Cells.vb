@@ -30,7 +30,7 @@ Partial Public Class FormMain
                 Dim _WkCol As Integer = _Loop Mod _MaxCol
                 Dim X As Integer = _MnuPnt.X
                 Dim Y As Integer = _MnuPnt.Y
-                ' This is the cell's area in _PB1 using the cell sizes and margins from _Mesure_BMP,
+                ' This is the cell's area in _PB1 using the cell sizes and margins from _Measure_BMP,
                 ' as _PB1_MouseUp and _PB1_Paint place it. The first cell that contains the point
                 ' wins.
                 Dim _Rect As New Rectangle(_SpcX + _WkCol * _PB1CellW, _SpcY + _WkRow * _PB1CellH, _PB1CellW, _PB1CellH)
@@ -144,7 +144,7 @@ Partial Public Class FormMain
     ''' Copies the UI values into fields, pads _Cells up to _MaxPos entries, then recomputes the
     ''' output and on-screen cell sizes.
     ''' </summary>
-    Public Sub _Mesure_BMP()
+    Public Sub _Measure_BMP()
         Try
             _OutW = CInt(_UD_OutW.Value)
             _OutH = CInt(_UD_OutH.Value)
@@ -202,10 +202,10 @@ Partial Public Class FormMain
     ''' </summary>
     Public Sub _Chg_Div()
         Try
-            _Mesure_BMP()
+            _Measure_BMP()
             ' Before Module1 makes _Cells, while FormMain is being made.
             If _Cells Is Nothing Then Exit Sub
-            ' The cell size labels show the size _Mesure_BMP gives the cells.
+            ' The cell size labels show the size _Measure_BMP gives the cells.
             _L_CellW.Text = _OutCellW.ToString
             _L_CellH.Text = _OutCellH.ToString
             _CurPos = Math.Max(0, Math.Min(_CurPos, _MaxPos - 1))

@@ -76,7 +76,7 @@ Partial Public Class FormMain
         End Try
     End Sub
 
-    Private Sub Me_ResizeBegim(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub Me_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles Me.ResizeBegin
         Try
             _NoResize = True

@@ -5,7 +5,7 @@ Option Explicit On
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
-#Region " #VBT#"
+#Region "Controls"
 
     ''' <summary>
     ''' With WithEvents, assigning a new control to one of these fields detaches the Handles-based

@@ -300,11 +300,11 @@ Module Module1
                         ' Needs _Cells.Count >= _MaxPos. Otherwise the index throws, the exception
                         ' is logged, and the settings file is left ending partway through the
                         ' list.
-                        For _CurPos1 As Integer = 0 To _MaxPos - 1
+                        For _Loop As Integer = 0 To _MaxPos - 1
 
                             ' Overwrites the shared _TmpCell, so any value a caller was keeping
                             ' there is lost.
-                            _TmpCell = _Cells(_CurPos1)
+                            _TmpCell = _Cells(_Loop)
                             ' One line per cell in the form "X,Y,Width,Height;Rot;File", with the
                             ' path last.
                             .WriteLine(_TmpCell._Rct.X.ToString & "," & _
