@@ -10,9 +10,7 @@ Partial Public Class FormMain
     Private Sub _CMS_Src_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) _
      Handles _CMS_Src.Opening
         Try
-            Dim X As Integer = System.Windows.Forms.Cursor.Position.X
-            Dim Y As Integer = System.Windows.Forms.Cursor.Position.Y
-            _MnuPnt = _PB1.PointToClient(New Point(X, Y))
+            _MnuPnt = _PB1.PointToClient(Cursor.Position)
         Catch ex As System.Exception
             _LogOut(ex)
         End Try
@@ -28,8 +26,6 @@ Partial Public Class FormMain
             For _Loop As Integer = 0 To _MaxPos - 1
                 Dim _WkRow As Integer = _Loop \ _MaxCol
                 Dim _WkCol As Integer = _Loop Mod _MaxCol
-                Dim X As Integer = _MnuPnt.X
-                Dim Y As Integer = _MnuPnt.Y
                 ' This is the cell's area in _PB1 using the cell sizes and margins from _Measure_BMP,
                 ' as _PB1_MouseUp and _PB1_Paint place it. The first cell that contains the point
                 ' wins.
@@ -186,8 +182,6 @@ Partial Public Class FormMain
                         ' 20) \ 3 = 200.
                         _PB1CellW = (_PB1W - (2 * _SpcX)) \ _MaxCol
                         _PB1CellH = (_PB1H - (2 * _SpcY)) \ _MaxRow
-                        _PB.Dispose()
-                        _BMP.Dispose()
                     End Using
                 End Using
             End Using
@@ -272,7 +266,7 @@ Partial Public Class FormMain
     End Sub
     Public Sub _Chg_PB1_Size()
         Try
-            If Me Is Nothing OrElse _PB1 Is Nothing Then Exit Sub
+            If _PB1 Is Nothing Then Exit Sub
             _PB1W = _PB1.Width
             _PB1H = _PB1.Height
             If (_MaxCol <> 0 AndAlso _MaxRow <> 0) Then

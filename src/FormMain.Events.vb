@@ -170,8 +170,7 @@ Partial Public Class FormMain
     Handles _B_Color.Click
         Try
             _ColDlg.Color = _B_Color.BackColor
-            Dim ret As Integer = _ColDlg.ShowDialog()   'hある
-            If ret = DialogResult.OK Then
+            If _ColDlg.ShowDialog() = DialogResult.OK Then
                 _B_Color.BackColor = _ColDlg.Color      'hある
                 ' The crop rectangle in _PB2 is drawn in the chosen color.
                 _PB2.OzSelectedRectangleColor = _ColDlg.Color
@@ -252,8 +251,7 @@ Partial Public Class FormMain
             ' FileDrop is the only format the DragEnter handlers here accept.
             Dim changeData As New DataObject _
     (DataFormats.FileDrop, Files)             'Filesをファイルドロップでセット
-            Dim ef As DragDropEffects = _
-    _FileLV.DoDragDrop(changeData, DragDropEffects.Copy Or DragDropEffects.Move)   'Copy可にしてDragDropを呼び出す
+            _FileLV.DoDragDrop(changeData, DragDropEffects.Copy Or DragDropEffects.Move)   'Copy可にしてDragDropを呼び出す
         Catch ex As Exception
             _LogOut(ex)
         End Try
@@ -631,8 +629,6 @@ Partial Public Class FormMain
                     ' output pixels scale with it.
                     e.Graphics.DrawImage(wkBMP, _
                         New Rectangle(_SpcX, _SpcY, _PB1CellW * _MaxCol, _PB1CellH * _MaxRow))
-                    wkGR.Dispose()                              '作業bitmap片付け
-                    wkBMP.Dispose()                             '
 
                 End Using
             End If

@@ -471,14 +471,11 @@ Module Module1
                         ' exception is logged, so no JPEG is written.
                         prm.Param(0) = New EncoderParameter(Encoder.Quality, CType(_FormMain._UD_Qrty.Text, Integer))
 
-                        Dim ImageEncoders() As ImageCodecInfo
-                        ImageEncoders = ImageCodecInfo.GetImageEncoders()
                         ' The file is saved only through an installed encoder with MIME type
                         ' image/jpeg, and the loop stops at the first match.
-                        For Each ie As ImageCodecInfo In ImageEncoders
+                        For Each ie As ImageCodecInfo In ImageCodecInfo.GetImageEncoders()
                             If ie.MimeType = "image/jpeg" Then
-                                Dim Jpg As ImageCodecInfo = ie
-                                _OutBMP.Save(_SvFile, Jpg, prm)
+                                _OutBMP.Save(_SvFile, ie, prm)
                                 Exit For
                             End If
                         Next
@@ -730,7 +727,7 @@ Module Module1
         Public hIcon As IntPtr
         Public iIcon As Integer
         Public dwAttributes As Integer
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=260)> Public szDisplayName As String
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=MAX_PATH)> Public szDisplayName As String
         <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=80)> Public szTypeName As String
     End Structure
 
