@@ -171,7 +171,7 @@ Partial Public Class FormMain
         Try
             _ColDlg.Color = _B_Color.BackColor
             If _ColDlg.ShowDialog() = DialogResult.OK Then
-                _B_Color.BackColor = _ColDlg.Color      'hある
+                _B_Color.BackColor = _ColDlg.Color
                 ' The crop rectangle in _PB2 is drawn in the chosen color.
                 _PB2.OzSelectedRectangleColor = _ColDlg.Color
             End If
@@ -185,24 +185,24 @@ Partial Public Class FormMain
         Try
             '■登録された選択リスト・セルデータを削除
 
-            _SelLB.Items.Clear()        'hある
+            _SelLB.Items.Clear()
             ' The grid is rebuilt after _Cells is emptied: by the spin boxes' ValueChanged
             ' handlers, and by _Chg_Div for a 1 x 1 grid, whose boxes do not change. Zero crop
             ' sizes are ignored by the rectangle handler.
-            _WkCell = Nothing           'hある
-            _Cells.Clear()              'hある
-            _PB1.OzImageFile = ""       'hある
+            _WkCell = Nothing
+            _Cells.Clear()
+            _PB1.OzImageFile = ""
 
-            _UD_DivH.Value = 1          'hある
-            _UD_DivV.Value = 1          'hある
+            _UD_DivH.Value = 1
+            _UD_DivV.Value = 1
             _Chg_Div()
-            _UD_RctX.Value = 0          'hある
-            _UD_RctY.Value = 0          'hある
-            _UD_RctW.Value = 0          'hある
-            _UD_RctH.Value = 0          'hある
+            _UD_RctX.Value = 0
+            _UD_RctY.Value = 0
+            _UD_RctW.Value = 0
+            _UD_RctH.Value = 0
 
-            _RB_NoRot.Checked = True    'hある
-            _PB2.OzImageFile = ""       'hある
+            _RB_NoRot.Checked = True
+            _PB2.OzImageFile = ""
         Catch ex As Exception
             _LogOut(ex)
         End Try
@@ -220,13 +220,13 @@ Partial Public Class FormMain
 
             _InMakList = True
             If Directory.Exists(e.SelectedDirectory) Then
-                _CurDir = e.SelectedDirectory           'hある
+                _CurDir = e.SelectedDirectory
                 ' A drive root arrives as two characters, so a backslash is added to make a root
                 ' path.
                 If _CurDir.Length = 2 Then
                     _CurDir = _CurDir & "\"
                 End If
-                _FileLV.OzDirectory = _CurDir           'hある
+                _FileLV.OzDirectory = _CurDir
             End If
             _InMakList = False
         Catch ex As Exception
@@ -285,7 +285,7 @@ Partial Public Class FormMain
             _CurCol = _CurPos Mod _MaxCol           ' _Cells(_CurPos)で直接参照
 
             ' _Cells is indexed by list position, so it must hold an entry for every list item.
-            _WkCell = _Cells(_CurPos)               'hある
+            _WkCell = _Cells(_CurPos)
 
             '■ファイル選択表示
             If Not (_WkCell._File = "") Then
@@ -369,7 +369,7 @@ Partial Public Class FormMain
                 _WkCell._Rot = "-"
             End If
             ' Stores the working cell back into the list so the redraw reads the new rotation.
-            _Cells(_CurPos) = _WkCell               'hあったいらない
+            _Cells(_CurPos) = _WkCell
             _PrvRot = _WkCell._Rot
             If Not _NoWk Then
                 _NoWk = True
@@ -405,7 +405,7 @@ Partial Public Class FormMain
             If _FormMain Is Nothing OrElse _
             CType(sender, RadioButton).Checked = False Then Exit Try
 
-            _PB_V = _RB_Lay_V.Checked               'hある
+            _PB_V = _RB_Lay_V.Checked
             If _PB_V Then
                 _FormMain._SC07.Orientation = Orientation.Horizontal
                 _FormMain._SC07.SplitterDistance = _Spl7PosV
@@ -428,7 +428,7 @@ Partial Public Class FormMain
             If _IniDone = False Then Return
             If CType(sender, OzUD.OzUD).Name.StartsWith("_UD_Out") Then
                 _OutW = _UD_OutW.Value           '出力Bitmapサイズ(横,縦)
-                _OutH = _UD_OutH.Value           'hある 
+                _OutH = _UD_OutH.Value
 
             End If
             If CType(sender, OzUD.OzUD).Name.StartsWith("_UD_Div") Then
@@ -441,7 +441,7 @@ Partial Public Class FormMain
             ' Integer division drops the remainder. An output of 400x300 with 3 columns and 2 rows
             ' gives 133x150 cells and an aspect of about 1.13.
             _OutCellW = _OutW \ _MaxCol          'セルサイズ(横,縦)
-            _OutCellH = _OutH \ _MaxRow          'hある
+            _OutCellH = _OutH \ _MaxRow
             ' A cell under one pixel gives 0 here; the aspect is left unchanged rather than
             ' divided by zero.
             If _OutCellW <> 0 AndAlso _OutCellH <> 0 Then
@@ -551,11 +551,11 @@ Partial Public Class FormMain
                     _WkCell = _Cells(_CurPos)
                     _Make_PB1(False, _CurPos)               'イメージ--再作成
 
-                    wkRMax = _SelLB.Items.Count             'hある
+                    wkRMax = _SelLB.Items.Count
                     ' Only cells that have a list entry are selected in the list; a cell past the
                     ' list count has no file.
                     If wkRMax > 0 AndAlso ii < wkRMax Then
-                        _SelLB.SelectedIndex = ii           'hある
+                        _SelLB.SelectedIndex = ii
                     End If
 
                     Exit For
@@ -572,7 +572,7 @@ Partial Public Class FormMain
     Private Sub _PB1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles _PB1.Resize
         Try
-            If _NoWk = True Then Exit Try           'hたぶん。必要なし
+            If _NoWk = True Then Exit Try
             _NoWk = True
             _Chg_PB1_Size()
             _NoWk = False
@@ -684,8 +684,8 @@ Partial Public Class FormMain
                 _WkCell._Rot = "-"
             End If
             ' The cropped and rotated image from _PB2 is kept with the cell.
-            _WkCell._Image = _PB2.OzSelectedImage   'hある
-            _Cells(_CurPos) = _WkCell               'hある
+            _WkCell._Image = _PB2.OzSelectedImage
+            _Cells(_CurPos) = _WkCell
         Catch ex As Exception
             _LogOut(ex)
         End Try
@@ -702,7 +702,7 @@ Partial Public Class FormMain
             _NoWk = True
             _WkCell._Rct = e.SelectedRectangle      '選択矩形　
             _WkCell._Image = _PB2.OzSelectedImage   '選択イメージ
-            _Cells(_CurPos) = _WkCell               'hある
+            _Cells(_CurPos) = _WkCell
 
             ' The event may arrive off the UI thread; the spin boxes must be set on the thread
             ' that owns them.
